@@ -227,6 +227,9 @@ Public Class HIDEwin
     Private Sub ExitToolStripMenuItem_Click() Handles ExitToolStripMenuItem.Click
         ' Exiting is refused while any window is hidden.
         If HiddenWinList.Count = 0 Then
+            ' A tray icon still shown when the form is disposed is removed again by its finalizer,
+            ' after the message loop has ended, which fails under Mono.
+            N1.Visible = False
             Me.Close()
 
             My.Computer.FileSystem.DeleteFile("C:\ITTOOLS\debugWH.txt")
