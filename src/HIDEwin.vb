@@ -169,6 +169,7 @@ Public Class HIDEwin
             CurrentWindow.Show()
             HiddenWinList.Remove(CurrentWindow)
         Else
+            SHOWwin.WindowTitle.Text = CurrentWindow.Title
             SHOWwin.Visible = True
         End If
     End Sub
@@ -242,6 +243,14 @@ Public Class HIDEwin
     Private Sub HideTitleToolStripMenuItem_Click() Handles HideTitleToolStripMenuItem.Click
         ' Keeps the first two characters, e.g. "Notepad" becomes "No******".
         CurrentWindow.Title = CurrentWindow.Title.Substring(0, 2) & "******"
+        WindowTitle.Text = CurrentWindow.Title
+    End Sub
+
+    Private Sub CustomTitleToolStripMenuItem_Click() Handles CustomTitleToolStripMenuItem.Click
+        ' Cancel gives "", which keeps the current title.
+        Dim NewTitle As String = InputBox("Title:", "Custom Title", CurrentWindow.Title)
+        If NewTitle = "" Then Exit Sub
+        CurrentWindow.Title = NewTitle
         WindowTitle.Text = CurrentWindow.Title
     End Sub
 End Class
