@@ -109,10 +109,15 @@ Public Class HIDEwinTests
         Return Said
     End Function
 
-    ' Hides the window through the tray's Hide menu and the dialog, with No Password when Password is "".
-    Private Function Hide(ByVal Title As String, ByVal Password As String) As List(Of String)
+    ' Opens a window with this title and picks it under the tray's Hide menu, which opens the dialog.
+    Private Sub OpenDialog(ByVal Title As String)
         Open(Title)
         Pick(Hider.HideToolStripMenuItem, Title)
+    End Sub
+
+    ' Hides the window through the tray's Hide menu and the dialog, with No Password when Password is "".
+    Private Function Hide(ByVal Title As String, ByVal Password As String) As List(Of String)
+        OpenDialog(Title)
         If Password = "" Then
             Hider.CheckBox1.Checked = True
         Else
@@ -140,8 +145,7 @@ Public Class HIDEwinTests
 
     <Fact>
     Public Sub HideLinkNeedsMatchingPasswordsAndChecksFollow()
-        Open("WH Rules")
-        Pick(Hider.HideToolStripMenuItem, "WH Rules")
+        OpenDialog("WH Rules")
         Assert.Equal("WH Rules", Hider.WindowTitle.Text)
         Dim Good As Color = WindowHider.My.Resources.GC.GetPixel(0, 0)
         Dim Marks As Func(Of String) = Function() If(CType(Hider.C1.BackgroundImage, Bitmap).GetPixel(0, 0) = Good, "G", "R") &
@@ -175,8 +179,7 @@ Public Class HIDEwinTests
 
     <Fact>
     Public Sub NoPasswordDisablesTheFieldsAndHidesAtOnce()
-        Open("WH Plain")
-        Pick(Hider.HideToolStripMenuItem, "WH Plain")
+        OpenDialog("WH Plain")
         Hider.PasswordTB1.Text = "typed"
         Hider.CheckBox1.Checked = True
         Assert.False(Hider.PasswordTB1.Enabled Or Hider.ConfirmTB1.Enabled)
@@ -195,8 +198,7 @@ Public Class HIDEwinTests
 
     <Fact>
     Public Sub TitleMenuHidesOrReplacesTheListedTitle()
-        Open("WH Title")
-        Pick(Hider.HideToolStripMenuItem, "WH Title")
+        OpenDialog("WH Title")
         Hider.HideTitleToolStripMenuItem.PerformClick()
         Assert.Equal("WH******", Hider.WindowTitle.Text)
         Dim Answer As String = "Private"
@@ -217,8 +219,7 @@ Public Class HIDEwinTests
 
     <Fact>
     Public Sub CancelHidesTheDialogAndClearsIt()
-        Open("WH Cancel")
-        Pick(Hider.HideToolStripMenuItem, "WH Cancel")
+        OpenDialog("WH Cancel")
         Hider.PasswordTB1.Text = "pw"
         Hider.ConfirmTB1.Text = "pw"
         Click(Hider.CANCEL)
