@@ -177,13 +177,14 @@ Public Class HIDEwin
 #End Region
 
     Private Sub N1_MouseClick() Handles N1.MouseClick
+        Dim sw As StreamWriter = Nothing
         Try
 
 
             ' FileMode.Create empties the file on every tray click, even when debug logging is
             ' off.
             Dim fs As New FileStream("C:\ITTOOLS\debugWH.txt", FileMode.Create)
-            Dim sw As New StreamWriter(fs)
+            sw = New StreamWriter(fs)
 
 
             VisiblWinList.Clear()
@@ -218,10 +219,12 @@ Public Class HIDEwin
                 win.MenuPosition = Index
                 Index += 1
             Next
-            sw.Close()
 
         Catch ex As Exception
             MsgBox(ex.ToString)
+        Finally
+            ' Closed on the error path too, or the next click cannot open the file again.
+            If sw IsNot Nothing Then sw.Close()
         End Try
     End Sub
 
@@ -241,8 +244,8 @@ Public Class HIDEwin
     End Sub
 
     Private Sub HideTitleToolStripMenuItem_Click() Handles HideTitleToolStripMenuItem.Click
-        ' Keeps the first two characters, e.g. "Notepad" becomes "No******".
-        CurrentWindow.Title = CurrentWindow.Title.Substring(0, 2) & "******"
+        ' Keeps the first two characters, e.g. "Notepad" becomes "No******", or the one a title has.
+        CurrentWindow.Title = Strings.Left(CurrentWindow.Title, 2) & "******"
         WindowTitle.Text = CurrentWindow.Title
     End Sub
 

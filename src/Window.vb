@@ -21,7 +21,9 @@ Public Class Window
     Public Function Show() As Boolean
         Try
             ' 9 is SW_RESTORE: shows the window and restores it if minimized or maximized.
-            Return ShowWindow(CType(HWND, IntPtr), 9)
+            ' ShowWindow returns whether the window was visible before, not whether it worked.
+            ShowWindow(CType(HWND, IntPtr), 9)
+            Return True
         Catch ex As Exception
             Return False
         End Try
