@@ -52,7 +52,7 @@ Public Class HIDEwin
     End Sub
 #End Region
 
-    Private Sub HIDE_VisibleChanged() Handles Me.VisibleChanged
+    Private Sub HIDEwin_VisibleChanged() Handles Me.VisibleChanged
         ' Assigning the Double from "/" to Left rounds to even, e.g. (1920 - 267) / 2 = 826.5
         ' becomes 826; the form is recentred on the primary work area each time it is shown or
         ' hidden.
@@ -104,7 +104,7 @@ Public Class HIDEwin
         End If
     End Sub
 
-    Private Sub HIDE_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
+    Private Sub HIDEwin_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
         ' Hiding during Load would be undone when the form is first shown, so a one-shot 100 ms
         ' timer hides it afterwards.
         timer.Interval = 100
@@ -135,7 +135,7 @@ Public Class HIDEwin
 
     Private Function GetWindowByIndex(ByVal Index As Integer) As Window
         GetWindowByIndex = Nothing
-        For Each win As Window In VisiblWinList
+        For Each win As Window In VisibleWinList
             If win.MenuPosition = Index Then Return win
         Next
     End Function
@@ -151,7 +151,7 @@ Public Class HIDEwin
 #Region "Lists"
     Protected Friend CurrentWindow As Window
     Protected Friend HiddenWinList As New List(Of Window)
-    Private VisiblWinList As New List(Of Window)
+    Private VisibleWinList As New List(Of Window)
 #End Region
 
 #Region "Menus"
@@ -187,7 +187,7 @@ Public Class HIDEwin
             sw = New StreamWriter(fs)
 
 
-            VisiblWinList.Clear()
+            VisibleWinList.Clear()
             HideToolStripMenuItem.DropDownItems.Clear()
             ShowToolStripMenuItem.DropDownItems.Clear()
 
@@ -202,7 +202,7 @@ Public Class HIDEwin
                 ' Only entries whose fourth field is "True", with a non-empty title and not
                 ' already hidden, are listed.
                 If winProps(3) = "True" And Not winProps(2) = "" And Not ExistInHideList(winProps(1)) Then _
-                    VisiblWinList.Add(New Window(winProps(0), CInt(winProps(1)), winProps(2)))
+                    VisibleWinList.Add(New Window(winProps(0), CInt(winProps(1)), winProps(2)))
 
             Next
             Dim Index As Integer = 0
@@ -214,7 +214,7 @@ Public Class HIDEwin
             Next
 
             Index = 0
-            For Each win As Window In VisiblWinList
+            For Each win As Window In VisibleWinList
                 Dim NewMenu As ToolStripMenuItem = HideToolStripMenuItem.DropDownItems.Add(win.Title, Nothing, AddressOf HideItemClicked)
                 win.MenuPosition = Index
                 Index += 1

@@ -3,15 +3,15 @@
 ''' again.
 ''' </summary>
 Public Class Window
-    Private CN, T As String
-    Private Pd As String = ""
+    Private _ClassName, _Title As String
+    Private _Password As String = ""
     Private HWND As Integer
     Private Hn As Boolean
     Private Index As Integer
     Public Sub New(ByVal ClassName As String, ByVal Handle As Integer, ByVal Title As String)
-        CN = ClassName
+        _ClassName = ClassName
         HWND = Handle
-        T = Title
+        _Title = Title
     End Sub
     <System.Runtime.InteropServices.DllImport("user32.dll", CharSet:=System.Runtime.InteropServices.CharSet.Ansi,
                                               SetLastError:=True, ExactSpelling:=True, EntryPoint:="ShowWindow")>
@@ -38,18 +38,18 @@ Public Class Window
     End Function
     Public Property Password() As String
         Get
-            Return Pd
+            Return _Password
         End Get
         Set(ByVal value As String)
-            Pd = value
+            _Password = value
         End Set
     End Property
     Public Property Title() As String
         Get
-            Return T
+            Return _Title
         End Get
         Set(ByVal value As String)
-            T = value
+            _Title = value
         End Set
     End Property
     Public ReadOnly Property Handle() As String
