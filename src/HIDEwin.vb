@@ -73,7 +73,7 @@ Public Class HIDEwin
         CurrentWindow.MenuPosition = HiddenWinList.IndexOf(CurrentWindow)
 
         If Not PasswordTB1.Text = "" Then
-            CurrentWindow.Password = (PasswordTB1.Text)
+            CurrentWindow.Password = PasswordTB1.Text
             MsgBox("Forgetting the password will be catastrophic.")
         End If
 
@@ -208,14 +208,14 @@ Public Class HIDEwin
             Dim Index As Integer = 0
 
             For Each win As Window In HiddenWinList
-                Dim NewMenu As ToolStripMenuItem = ShowToolStripMenuItem.DropDownItems.Add(win.Title, Nothing, AddressOf ShowItemClicked)
+                ShowToolStripMenuItem.DropDownItems.Add(win.Title, Nothing, AddressOf ShowItemClicked)
                 win.MenuPosition = Index
                 Index += 1
             Next
 
             Index = 0
             For Each win As Window In VisibleWinList
-                Dim NewMenu As ToolStripMenuItem = HideToolStripMenuItem.DropDownItems.Add(win.Title, Nothing, AddressOf HideItemClicked)
+                HideToolStripMenuItem.DropDownItems.Add(win.Title, Nothing, AddressOf HideItemClicked)
                 win.MenuPosition = Index
                 Index += 1
             Next
